@@ -2,10 +2,12 @@ Public Class WindowTests
     Inherits FormTest
 
     <Fact>
-    Public Sub LogWindow_ShowsOneQueuedMessageATickAndEachOnce_AndCopiesItsList()
+    Public Sub LogWindow_ShowsOneQueuedMessageATickAndEachOnce_CopiesItsList_AndLeavesTheTop()
         Dim log = Forms.LogForm2
         Dim errLog = Forms.Form1.errLog
         log.Show()
+        log.CheckBox1.Checked = False
+        Assert.False(log.TopMost)
         Clipboard.SetText("before")
         log.btnCopyToClipboard.PerformClick()
         Assert.Equal("before", Clipboard.GetText())
