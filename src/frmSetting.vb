@@ -126,7 +126,8 @@ Public Class frmSetting
     End Sub
 
     Private Sub btnSavenClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavenClose.Click
-        configSave2(Form1.inipath)
+        ' A settings file that can't be written keeps the window open with the user's changes.
+        If Not configSave2(Form1.inipath) Then Exit Sub
 
 
         ' This reads the value configSave2 has just taken from the checkbox, so the backup follows
@@ -141,10 +142,10 @@ Public Class frmSetting
 
     End Sub
 
-    Private Sub configSave2(ByVal fpath As String)
+    Private Function configSave2(ByVal fpath As String) As Boolean
 
+        Dim fw As StreamWriter = Nothing
         Try
-            Dim fw As StreamWriter
             fw = My.Computer.FileSystem.OpenTextFileWriter(fpath, False)
 
             'Process file write
@@ -208,16 +209,20 @@ Public Class frmSetting
 
 
             fw.Close()
+            Return True
 
         Catch ex As Exception
 
-            ' A failed write is only reported on the console, and the caller still reloads and
-            ' closes.
+            ' A failed write is shown to the user, and the caller learns of it from the result.
             Console.WriteLine(ex.Message)
+            MsgBox(ex.Message)
+            Return False
 
+        Finally
+            If fw IsNot Nothing Then fw.Dispose()
         End Try
 
-    End Sub
+    End Function
 
     Private Sub lll_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lllAffinity.SelectedIndexChanged
 

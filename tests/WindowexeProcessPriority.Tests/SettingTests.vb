@@ -124,4 +124,24 @@ Public Class SettingTests
         Assert.True(Forms.Form1.cfgBackUpFile)
         IO.File.Delete(backup)
     End Sub
+
+    <Fact>
+    Public Sub SaveAndClose_KeepsTheWindowAndItsRules_WhenTheFileCannotBeWritten()
+        Dim form = OpenSettings("File///usr/bin/sleep//Idle//1", "")
+        Forms.Form1.inipath = Path.Combine(Dir, "missing", "settings.txt")
+        form.dgv.Rows.Add("Dir", "/opt", "High", "1")
+
+        Dim shown As Boolean = False
+        OnceOpen(Function(f) f.GetType().Name = "MessageBoxForm",
+                 Sub(box)
+                     shown = True
+                     box.Close()
+                 End Sub)
+        form.btnSavenClose.PerformClick()
+
+        Assert.True(shown)
+        Assert.True(form.Visible)
+        Assert.Equal({"File///usr/bin/sleep//Idle//1", "Dir///opt//High//1"}, Rows(form))
+        Assert.Equal({"File", "/usr/bin/sleep", "Idle", "1"}, Forms.Form1.cfgProcessArray(0))
+    End Sub
 End Class
