@@ -28,7 +28,7 @@ Partial Class frmSetting
         Me.lblDoubleClick = New System.Windows.Forms.Label()
         Me.lllAffinity = New System.Windows.Forms.ListBox()
         Me.lblSelectCPU = New System.Windows.Forms.Label()
-        Me.btnRefresh = New System.Windows.Forms.Button()
+        Me.btnProcessList = New System.Windows.Forms.Button()
         Me.cmbType = New System.Windows.Forms.ComboBox()
         Me.cmbPriority = New System.Windows.Forms.ComboBox()
         Me.dgv = New System.Windows.Forms.DataGridView()
@@ -107,14 +107,14 @@ Partial Class frmSetting
         Me.lblSelectCPU.TabIndex = 7
         Me.lblSelectCPU.Text = "Select CPU# (AffinityMask Calc)"
         '
-        'btnRefresh
+        'btnProcessList
         '
-        Me.btnRefresh.Location = New System.Drawing.Point(791, 407)
-        Me.btnRefresh.Name = "btnRefresh"
-        Me.btnRefresh.Size = New System.Drawing.Size(193, 23)
-        Me.btnRefresh.TabIndex = 11
-        Me.btnRefresh.Text = "List of Processes"
-        Me.btnRefresh.UseVisualStyleBackColor = True
+        Me.btnProcessList.Location = New System.Drawing.Point(791, 407)
+        Me.btnProcessList.Name = "btnProcessList"
+        Me.btnProcessList.Size = New System.Drawing.Size(193, 23)
+        Me.btnProcessList.TabIndex = 11
+        Me.btnProcessList.Text = "List of Processes"
+        Me.btnProcessList.UseVisualStyleBackColor = True
         '
         'cmbType
         '
@@ -275,7 +275,7 @@ Partial Class frmSetting
         Me.TabPage1.Controls.Add(Me.btnAddProcess)
         Me.TabPage1.Controls.Add(Me.lblPath)
         Me.TabPage1.Controls.Add(Me.lblType)
-        Me.TabPage1.Controls.Add(Me.btnRefresh)
+        Me.TabPage1.Controls.Add(Me.btnProcessList)
         Me.TabPage1.Controls.Add(Me.cmbAffinity)
         Me.TabPage1.Controls.Add(Me.cmbPriority)
         Me.TabPage1.Location = New System.Drawing.Point(4, 32)
@@ -408,7 +408,7 @@ Partial Class frmSetting
     Friend WithEvents lblDoubleClick As System.Windows.Forms.Label
     Friend WithEvents lllAffinity As System.Windows.Forms.ListBox
     Friend WithEvents lblSelectCPU As System.Windows.Forms.Label
-    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnProcessList As System.Windows.Forms.Button
     Friend WithEvents cmbType As System.Windows.Forms.ComboBox
     Friend WithEvents cmbPriority As System.Windows.Forms.ComboBox
     Friend WithEvents dgv As System.Windows.Forms.DataGridView

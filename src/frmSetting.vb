@@ -81,7 +81,7 @@ Public Class frmSetting
             Label1.Text = "더블클릭시 선택항목 삭제"
             lblSelectCPU.Text = "선호도 계산기 (다중선택가능)"
             chkShowConsoleWindow.Text = "프로그램 시작시 콘솔 로그화면 보기 (프로그램 재시작 필요)"
-            btnRefresh.Text = "프로세스 목록보기"
+            btnProcessList.Text = "프로세스 목록보기"
             lblType.Text = "추가 형식"
             lblPath.Text = "위치"
             lblPriority.Text = "우선순위"
@@ -125,7 +125,7 @@ Public Class frmSetting
 
     End Sub
 
-    Private Sub btnSavenClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavenClose.Click
+    Private Sub btnSavenClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavenClose.Click
         ' A settings file that can't be written keeps the window open with the user's changes.
         If Not configSave2(Form1.inipath) Then Exit Sub
 
@@ -264,7 +264,7 @@ Public Class frmSetting
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+    Private Sub btnProcessList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessList.Click
         frmProcesslist.ShowDialog()
 
     End Sub
@@ -287,7 +287,7 @@ Public Class frmSetting
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         configSave2(AppDomain.CurrentDomain.BaseDirectory & TextBox1.Text & ".txt")
 

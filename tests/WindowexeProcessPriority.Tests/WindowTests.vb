@@ -36,7 +36,7 @@ Public Class WindowTests
                      rows = list.lvProcess.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text).ToArray()).ToArray()
                      list.Close()
                  End Sub)
-        Forms.frmSetting.btnRefresh.PerformClick()
+        Forms.frmSetting.btnProcessList.PerformClick()
 
         Assert.Contains({"sleep", "/usr/bin/sleep", "Normal"}, rows)
         Assert.DoesNotContain(rows, Function(r) r(0) = "napper")
