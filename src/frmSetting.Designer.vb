@@ -26,7 +26,7 @@ Partial Class frmSetting
         Me.btnAddProcess = New System.Windows.Forms.Button()
         Me.btnSavenClose = New System.Windows.Forms.Button()
         Me.lblDoubleClick = New System.Windows.Forms.Label()
-        Me.lllAffinity = New System.Windows.Forms.ListBox()
+        Me.lstAffinity = New System.Windows.Forms.ListBox()
         Me.lblSelectCPU = New System.Windows.Forms.Label()
         Me.btnProcessList = New System.Windows.Forms.Button()
         Me.cmbType = New System.Windows.Forms.ComboBox()
@@ -41,7 +41,7 @@ Partial Class frmSetting
         Me.lblPath = New System.Windows.Forms.Label()
         Me.lblPriority = New System.Windows.Forms.Label()
         Me.lblAffinity = New System.Windows.Forms.Label()
-        Me.cmbPath = New System.Windows.Forms.TextBox()
+        Me.txtPath = New System.Windows.Forms.TextBox()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
@@ -52,7 +52,7 @@ Partial Class frmSetting
         Me.chkShowConsoleWindow = New System.Windows.Forms.CheckBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.llbExitProcess = New System.Windows.Forms.ListBox()
+        Me.lstExitProcess = New System.Windows.Forms.ListBox()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.Button3 = New System.Windows.Forms.Button()
         CType(Me.dgv, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -88,15 +88,15 @@ Partial Class frmSetting
         Me.lblDoubleClick.TabIndex = 1
         Me.lblDoubleClick.Text = "DoubleClick to Remove Selected Item"
         '
-        'lllAffinity
+        'lstAffinity
         '
-        Me.lllAffinity.FormattingEnabled = True
-        Me.lllAffinity.ItemHeight = 12
-        Me.lllAffinity.Location = New System.Drawing.Point(790, 38)
-        Me.lllAffinity.Name = "lllAffinity"
-        Me.lllAffinity.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
-        Me.lllAffinity.Size = New System.Drawing.Size(194, 328)
-        Me.lllAffinity.TabIndex = 6
+        Me.lstAffinity.FormattingEnabled = True
+        Me.lstAffinity.ItemHeight = 12
+        Me.lstAffinity.Location = New System.Drawing.Point(790, 38)
+        Me.lstAffinity.Name = "lstAffinity"
+        Me.lstAffinity.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lstAffinity.Size = New System.Drawing.Size(194, 328)
+        Me.lstAffinity.TabIndex = 6
         '
         'lblSelectCPU
         '
@@ -222,12 +222,12 @@ Partial Class frmSetting
         Me.lblAffinity.TabIndex = 20
         Me.lblAffinity.Text = "Affinity"
         '
-        'cmbPath
+        'txtPath
         '
-        Me.cmbPath.Location = New System.Drawing.Point(90, 409)
-        Me.cmbPath.Name = "cmbPath"
-        Me.cmbPath.Size = New System.Drawing.Size(693, 21)
-        Me.cmbPath.TabIndex = 21
+        Me.txtPath.Location = New System.Drawing.Point(90, 409)
+        Me.txtPath.Name = "txtPath"
+        Me.txtPath.Size = New System.Drawing.Size(693, 21)
+        Me.txtPath.TabIndex = 21
         '
         'TextBox1
         '
@@ -264,10 +264,10 @@ Partial Class frmSetting
         Me.TabPage1.Controls.Add(Me.Button3)
         Me.TabPage1.Controls.Add(Me.lblDoubleClick)
         Me.TabPage1.Controls.Add(Me.Button1)
-        Me.TabPage1.Controls.Add(Me.lllAffinity)
+        Me.TabPage1.Controls.Add(Me.lstAffinity)
         Me.TabPage1.Controls.Add(Me.TextBox1)
         Me.TabPage1.Controls.Add(Me.lblSelectCPU)
-        Me.TabPage1.Controls.Add(Me.cmbPath)
+        Me.TabPage1.Controls.Add(Me.txtPath)
         Me.TabPage1.Controls.Add(Me.dgv)
         Me.TabPage1.Controls.Add(Me.lblAffinity)
         Me.TabPage1.Controls.Add(Me.cmbType)
@@ -293,7 +293,7 @@ Partial Class frmSetting
         Me.TabPage2.Controls.Add(Me.chkShowConsoleWindow)
         Me.TabPage2.Controls.Add(Me.Label1)
         Me.TabPage2.Controls.Add(Me.Button2)
-        Me.TabPage2.Controls.Add(Me.llbExitProcess)
+        Me.TabPage2.Controls.Add(Me.lstExitProcess)
         Me.TabPage2.Controls.Add(Me.ComboBox1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 32)
         Me.TabPage2.Name = "TabPage2"
@@ -352,14 +352,14 @@ Partial Class frmSetting
         Me.Button2.Text = "Add"
         Me.Button2.UseVisualStyleBackColor = True
         '
-        'llbExitProcess
+        'lstExitProcess
         '
-        Me.llbExitProcess.FormattingEnabled = True
-        Me.llbExitProcess.ItemHeight = 12
-        Me.llbExitProcess.Location = New System.Drawing.Point(20, 45)
-        Me.llbExitProcess.Name = "llbExitProcess"
-        Me.llbExitProcess.Size = New System.Drawing.Size(324, 196)
-        Me.llbExitProcess.TabIndex = 1
+        Me.lstExitProcess.FormattingEnabled = True
+        Me.lstExitProcess.ItemHeight = 12
+        Me.lstExitProcess.Location = New System.Drawing.Point(20, 45)
+        Me.lstExitProcess.Name = "lstExitProcess"
+        Me.lstExitProcess.Size = New System.Drawing.Size(324, 196)
+        Me.lstExitProcess.TabIndex = 1
         '
         'ComboBox1
         '
@@ -406,7 +406,7 @@ Partial Class frmSetting
     Friend WithEvents btnAddProcess As System.Windows.Forms.Button
     Friend WithEvents btnSavenClose As System.Windows.Forms.Button
     Friend WithEvents lblDoubleClick As System.Windows.Forms.Label
-    Friend WithEvents lllAffinity As System.Windows.Forms.ListBox
+    Friend WithEvents lstAffinity As System.Windows.Forms.ListBox
     Friend WithEvents lblSelectCPU As System.Windows.Forms.Label
     Friend WithEvents btnProcessList As System.Windows.Forms.Button
     Friend WithEvents cmbType As System.Windows.Forms.ComboBox
@@ -421,14 +421,14 @@ Partial Class frmSetting
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents cmbPath As System.Windows.Forms.TextBox
+    Friend WithEvents txtPath As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-    Friend WithEvents llbExitProcess As System.Windows.Forms.ListBox
+    Friend WithEvents lstExitProcess As System.Windows.Forms.ListBox
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents chkShowConsoleWindow As System.Windows.Forms.CheckBox

@@ -61,15 +61,15 @@ Public Class frmSetting
         Form1.GetProcessAffinityMask(currentProcess, lpProcessAffinityMask, lpSystemAffinityMask)
 
 
-        llbExitProcess.Items.Clear()
+        lstExitProcess.Items.Clear()
 
-        llbExitProcess.Items.AddRange(Form1.cfgExitProcess.ToArray)
+        lstExitProcess.Items.AddRange(Form1.cfgExitProcess.ToArray)
 
         For iCount = 0 To lngCores - 1
 
-            ' The lll_SelectedIndexChanged handler reads the mask back from the text after " - ",
+            ' The lstAffinity_SelectedIndexChanged handler reads the mask back from the text after " - ",
             ' so this label format must not change. For example, CPU 3 is shown as "CPU 3 - 8".
-            lllAffinity.Items.Add("CPU " & iCount.ToString & " - " & 2 ^ iCount)
+            lstAffinity.Items.Add("CPU " & iCount.ToString & " - " & 2 ^ iCount)
 
         Next
 
@@ -110,14 +110,14 @@ Public Class frmSetting
     Private Sub btnAddProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddProcess.Click
         ' One trailing backslash is removed before the existence check, so the same text is both
         ' checked and stored.
-        cmbPath.Text = Regex.Replace(cmbPath.Text, "\\$", "")
+        txtPath.Text = Regex.Replace(txtPath.Text, "\\$", "")
 
-        If cmbType.Text = "File" AndAlso File.Exists(cmbPath.Text) Then
+        If cmbType.Text = "File" AndAlso File.Exists(txtPath.Text) Then
             ' The " (...)" suffix is removed, so only the English priority name and the bare mask
             ' number are stored. For example, "High (높음)" becomes "High".
-            dgv.Rows.Add(cmbType.Text, cmbPath.Text, Regex.Replace(cmbPriority.Text, " \(.*", ""), Regex.Replace(cmbAffinity.Text, " \(.*", ""))
-        ElseIf cmbType.Text = "Dir" AndAlso Directory.Exists(cmbPath.Text) Then
-            dgv.Rows.Add(cmbType.Text, cmbPath.Text, Regex.Replace(cmbPriority.Text, " \(.*", ""), Regex.Replace(cmbAffinity.Text, " \(.*", ""))
+            dgv.Rows.Add(cmbType.Text, txtPath.Text, Regex.Replace(cmbPriority.Text, " \(.*", ""), Regex.Replace(cmbAffinity.Text, " \(.*", ""))
+        ElseIf cmbType.Text = "Dir" AndAlso Directory.Exists(txtPath.Text) Then
+            dgv.Rows.Add(cmbType.Text, txtPath.Text, Regex.Replace(cmbPriority.Text, " \(.*", ""), Regex.Replace(cmbAffinity.Text, " \(.*", ""))
         Else
             MsgBox(Form1.lng_dirnotexists)
         End If
@@ -192,10 +192,10 @@ Public Class frmSetting
 
             'ExitProcess File Write
 
-            For I = 0 To llbExitProcess.Items.Count - 1
-                Form1.cfgExitProcess.Add(CStr(llbExitProcess.Items(I)))
+            For I = 0 To lstExitProcess.Items.Count - 1
+                Form1.cfgExitProcess.Add(CStr(lstExitProcess.Items(I)))
 
-                fw.WriteLine("ExitProcess:" & llbExitProcess.Items(I))
+                fw.WriteLine("ExitProcess:" & lstExitProcess.Items(I))
             Next
 
             Form1.cfgShowConsole = chkShowConsoleWindow.Checked
@@ -224,17 +224,17 @@ Public Class frmSetting
 
     End Function
 
-    Private Sub lll_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lllAffinity.SelectedIndexChanged
+    Private Sub lstAffinity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstAffinity.SelectedIndexChanged
 
         Dim count As Integer
         Dim nowValue As ULong = 0
         Dim cpuID As ULong
 
-        For count = 0 To lllAffinity.Items.Count - 1
-            If lllAffinity.GetSelected(count) Then
+        For count = 0 To lstAffinity.Items.Count - 1
+            If lstAffinity.GetSelected(count) Then
                 ' Each selected CPU adds its own power-of-two value. For example, selecting CPU 0
                 ' and CPU 2 gives 1 + 4 = 5.
-                cpuID = Regex.Replace(lllAffinity.Items(count).ToString, ".* - ", "")
+                cpuID = Regex.Replace(lstAffinity.Items(count).ToString, ".* - ", "")
 
                 nowValue = nowValue + cpuID
 
@@ -310,20 +310,20 @@ Public Class frmSetting
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If ComboBox1.Text <> "" Then
-            llbExitProcess.Items.Add(ComboBox1.Text) '이걸 Form1의 listbox에 추가해주면 종료시 닫혀야 할 process가 추가된다...
+            lstExitProcess.Items.Add(ComboBox1.Text) '이걸 Form1의 listbox에 추가해주면 종료시 닫혀야 할 process가 추가된다...
             ComboBox1.Text = ""
         End If
     End Sub
 
-    Private Sub llbExitProcess_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles llbExitProcess.MouseDoubleClick
+    Private Sub lstExitProcess_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstExitProcess.MouseDoubleClick
         ' The item is removed only when exactly one item is selected.
-        If llbExitProcess.SelectedItems.Count = 1 Then
-            llbExitProcess.Items.RemoveAt(llbExitProcess.SelectedIndex)
+        If lstExitProcess.SelectedItems.Count = 1 Then
+            lstExitProcess.Items.RemoveAt(lstExitProcess.SelectedIndex)
         End If
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        lllAffinity.SelectedItems.Clear()
+        lstAffinity.SelectedItems.Clear()
     End Sub
 
     Friend Class ComboBoxExt

@@ -21,8 +21,8 @@ Public Class SettingTests
         Dim form = OpenSettings("File///usr/bin/sleep//Idle//1", "", "ResetProcess:True")
 
         Assert.Equal({"File///usr/bin/sleep//Idle//1"}, Rows(form))
-        Assert.Equal(Environment.ProcessorCount, form.lllAffinity.Items.Count)
-        Assert.Equal("CPU 1 - 2", form.lllAffinity.Items(1))
+        Assert.Equal(Environment.ProcessorCount, form.lstAffinity.Items.Count)
+        Assert.Equal("CPU 1 - 2", form.lstAffinity.Items(1))
         Assert.Equal(CStr(2 ^ Environment.ProcessorCount - 1), form.cmbAffinity.Text)
         Assert.Equal("RealTime", form.cmbPriority.Text)
         Assert.True(form.chkResetProcess.Checked)
@@ -34,13 +34,13 @@ Public Class SettingTests
         Dim form = OpenSettings("")
         Assert.Equal("우선 순위 설정", form.TabControl1.TabPages(0).Text)
 
-        form.cmbPath.Text = "/usr/bin/sleep"
+        form.txtPath.Text = "/usr/bin/sleep"
         form.cmbPriority.SelectedItem = "Idle (낮음)"
-        form.lllAffinity.SetSelected(0, True)
-        form.lllAffinity.SetSelected(1, True)
+        form.lstAffinity.SetSelected(0, True)
+        form.lstAffinity.SetSelected(1, True)
         form.btnAddProcess.PerformClick()
         form.cmbType.Text = "Dir"
-        form.cmbPath.Text = Dir
+        form.txtPath.Text = Dir
         form.btnAddProcess.PerformClick()
         Assert.Equal({"File///usr/bin/sleep//Idle//3", "Dir//" & Dir & "//Idle//3"}, Rows(form))
 
@@ -51,7 +51,7 @@ Public Class SettingTests
                      shown = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)
                      box.Close()
                  End Sub)
-        form.cmbPath.Text = Path.Combine(Dir, "missing")
+        form.txtPath.Text = Path.Combine(Dir, "missing")
         form.btnAddProcess.PerformClick()
 
         Assert.Equal(Forms.Form1.lng_dirnotexists, shown)
@@ -73,12 +73,12 @@ Public Class SettingTests
         Dim form = OpenSettings("")
         Dim systemMask As String = form.cmbAffinity.Text
 
-        form.lllAffinity.SetSelected(0, True)
-        form.lllAffinity.SetSelected(1, True)
+        form.lstAffinity.SetSelected(0, True)
+        form.lstAffinity.SetSelected(1, True)
         Assert.Equal("3", form.cmbAffinity.Text.Split(" "c)(0))
 
         form.Button3.PerformClick()
-        Assert.Empty(form.lllAffinity.SelectedItems)
+        Assert.Empty(form.lstAffinity.SelectedItems)
         Assert.Equal(systemMask, form.cmbAffinity.Text)
         Assert.Equal(1, form.cmbAffinity.Items.Count)
     End Sub
@@ -90,9 +90,9 @@ Public Class SettingTests
         form.TabControl1.SelectedIndex = 1
         Assert.Equal({"sleep"}, form.ComboBox1.Items.Cast(Of String))
 
-        form.llbExitProcess.SelectedIndex = 0
-        DoubleClick(form.llbExitProcess)
-        Assert.Equal({"notepad.exe"}, form.llbExitProcess.Items.Cast(Of String))
+        form.lstExitProcess.SelectedIndex = 0
+        DoubleClick(form.lstExitProcess)
+        Assert.Equal({"notepad.exe"}, form.lstExitProcess.Items.Cast(Of String))
     End Sub
 
     <Fact>
