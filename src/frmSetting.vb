@@ -1,7 +1,6 @@
 Imports System.Text.RegularExpressions
 
 Imports System.IO
-Imports System.IO.TextReader
 Imports System.Globalization
 
 Public Class frmSetting
@@ -46,29 +45,21 @@ Public Class frmSetting
         ' the same order.
         cmbPriority.SelectedIndex = 4
 
-        Dim lngCores As Long
         Dim lpProcessAffinityMask As Long
-        Dim currentProcess As IntPtr
         Dim iCount As Long
 
-        lngCores = Environment.ProcessorCount
-
-        lpProcessAffinityMask = 0
-
-        currentProcess = Process.GetCurrentProcess.Handle
-
         ' This fills lpSystemAffinityMask, which becomes the first and default affinity option.
-        Form1.GetProcessAffinityMask(currentProcess, lpProcessAffinityMask, lpSystemAffinityMask)
+        Form1.GetProcessAffinityMask(Process.GetCurrentProcess.Handle, lpProcessAffinityMask, lpSystemAffinityMask)
 
 
         lstExitProcess.Items.Clear()
 
         lstExitProcess.Items.AddRange(Form1.cfgExitProcess.ToArray)
 
-        For iCount = 0 To lngCores - 1
+        For iCount = 0 To Environment.ProcessorCount - 1
 
-            ' The lstAffinity_SelectedIndexChanged handler reads the mask back from the text after " - ",
-            ' so this label format must not change. For example, CPU 3 is shown as "CPU 3 - 8".
+            ' The lstAffinity_SelectedIndexChanged handler reads the mask back from the text after
+            ' " - ", so this label format must not change. For example, CPU 3 is shown as "CPU 3 - 8".
             lstAffinity.Items.Add("CPU " & iCount.ToString & " - " & 2 ^ iCount)
 
         Next
@@ -164,8 +155,7 @@ Public Class frmSetting
 
                 Next
 
-                Dim strItem() As String = items_temp.ToArray
-                Form1.cfgProcessArray.Add(strItem)
+                Form1.cfgProcessArray.Add(items_temp.ToArray)
 
 
                 ' Each row is one line joined with "//", for example "File//C:\a.exe//High//5".
@@ -228,15 +218,15 @@ Public Class frmSetting
 
         Dim count As Integer
         Dim nowValue As ULong = 0
-        Dim cpuID As ULong
+        Dim cpuMask As ULong
 
         For count = 0 To lstAffinity.Items.Count - 1
             If lstAffinity.GetSelected(count) Then
                 ' Each selected CPU adds its own power-of-two value. For example, selecting CPU 0
                 ' and CPU 2 gives 1 + 4 = 5.
-                cpuID = Regex.Replace(lstAffinity.Items(count).ToString, ".* - ", "")
+                cpuMask = Regex.Replace(lstAffinity.Items(count).ToString, ".* - ", "")
 
-                nowValue = nowValue + cpuID
+                nowValue = nowValue + cpuMask
 
             End If
         Next
