@@ -6,16 +6,15 @@ Public Class LogForm2
     Private Sub btnCopyToClipboard_Click(sender As System.Object, e As System.EventArgs) Handles btnCopyToClipboard.Click
         ' If we can copy something
         If Me.logListBox1.Items.Count > 0 Then
-            ' Create the array
-            Dim stringArray As List(Of String) = New List(Of String)
-            ' Add the items to the array
+            ' Create the list
+            Dim lines As List(Of String) = New List(Of String)
+            ' Add the items to the list
             For i = 0 To Me.logListBox1.Items.Count() - 1
-                stringArray.Add(Me.logListBox1.Items(i).ToString())
+                lines.Add(Me.logListBox1.Items(i).ToString())
             Next
-            ' Join all the items with a line break in between them
-            Dim st = String.Join(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10), stringArray.ToArray())
-            ' Send the string to the clipboard
-            Clipboard.SetText(st)
+            ' Join all the items with a line break in between them, and send the string to the
+            ' clipboard
+            Clipboard.SetText(String.Join(vbCrLf, lines))
 
         End If
     End Sub
@@ -25,12 +24,11 @@ Public Class LogForm2
     ''' two messages per second.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        Dim tmp = Form1.errLog
-        If tmp.Count > 0 Then
+        If Form1.errLog.Count > 0 Then
             ' A message already in the list is not added again, but is still removed from the
             ' queue below.
-            If -1 = Me.logListBox1.FindStringExact(tmp(0)) Then
-                Me.logListBox1.Items.Add(tmp(0))
+            If ListBox.NoMatches = Me.logListBox1.FindStringExact(Form1.errLog(0)) Then
+                Me.logListBox1.Items.Add(Form1.errLog(0))
             End If
             ' remove first item so it won't appear again
             Form1.errLog.RemoveAt(0)
